@@ -907,6 +907,7 @@ Partial Class FormAction
         Me.MaximumSize = New System.Drawing.Size(710, 345)
         Me.MinimumSize = New System.Drawing.Size(550, 345)
         Me.Name = "FormAction"
+        Me.ShowInTaskbar = False
         Me.Text = "AsProcessTitleGet.exe  Ver x.xx  Action"
         CType(Me.PictureBoxSizeChange, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
