@@ -60,8 +60,9 @@ Public Class FormAction
         Dim FileCount As Integer = 0
         For Each LinePathFileName As String In FullPathFileName
             FileCount += 1
-            ' Keeps the text after the last "\". Example: "C:\log\a.csv" gives "a.csv".
-            FileNameYesterday = Strings.Right(LinePathFileName, Len(LinePathFileName) - InStrRev(LinePathFileName, "\"))
+            ' Keeps the file name, whichever separator the system returns. Example: "C:\log\a.csv"
+            ' gives "a.csv".
+            FileNameYesterday = Path.GetFileName(LinePathFileName)
         Next
         If FileCount = 1 Then
             RadioButtonYesterday.Text = ThisDate.AddDays(-1).ToString("M/dd")
@@ -143,9 +144,6 @@ Public Class FormAction
                               Button24, Button25, Button26, Button27, Button28, Button29, Button30, Button31,
                               Button32, Button33, Button34, Button35, Button36, Button37, Button38, Button39
                               }
-        For i As Integer = 0 To ButtonControlArray.Length - 1
-            AddHandler ButtonControlArray(i).Click, AddressOf ButtonUpdate_Click
-        Next
         ' The last button gets the same cancel label in every bank, whatever the settings held
         ' before.
         My.Settings.Item("ButtonTextA" & ButtonLastNumber) = "取り消し"
@@ -163,10 +161,14 @@ Public Class FormAction
         LabelBank.Text = "Bank = A"
         BankSuffix = "A"
 
-        ' Each call ends with a click on button 39. The first such click that reaches
-        ' ButtonUpdate_Click only sets FormActionReadyFlag.
+        ' Each call ends with a click on button 39. The handlers are added only after them, so
+        ' these clicks do not reach ButtonUpdate_Click and the saved ActionNumber survives; the
+        ' first click that does, at the end of this Load, only sets FormActionReadyFlag.
         ButtonTextUpdate(ThisProcedureName)
         ButtonTextUpdate(ThisProcedureName)
+        For i As Integer = 0 To ButtonControlArray.Length - 1
+            AddHandler ButtonControlArray(i).Click, AddressOf ButtonUpdate_Click
+        Next
         ' Read after the button texts so that ButtonNameArray already holds names for the saved
         ' index. An empty value means no action was running.
         ActionNumber = My.Settings.Item("ActionNumber")
