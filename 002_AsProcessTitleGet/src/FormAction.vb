@@ -1374,6 +1374,22 @@ Public Class FormAction
     End Sub
 
     ''' <summary>
+    ''' Ctrl held as LogEdit is pressed sends this click down the extract path; TimerLogEditKeyUp
+    ''' clears the mark again.
+    ''' </summary>
+    Private Sub ButtonLogEdit_MouseDown(sender As Object, e As MouseEventArgs) Handles ButtonLogEdit.MouseDown
+
+        Dim ThisProcedureName As String = ThisFormName & "." & System.Reflection.MethodBase.GetCurrentMethod().Name
+
+        If (ModifierKeys And Keys.Control) = Keys.Control Then
+            CtrlKyeLogEditFlag = True
+            ButtonLogEdit.BackColor = Color.Yellow
+            TimerLogEditKeyUp.Enabled = True
+        End If
+
+    End Sub
+
+    ''' <summary>
     ''' Fires 3000 ms after being enabled, then clears the LogEdit highlight and the Ctrl flag.
     ''' </summary>
     Private Sub TimerLogEditKeyUp_Tick(sender As Object, e As EventArgs) Handles TimerLogEditKeyUp.Tick
