@@ -160,4 +160,32 @@ Public Class FormActionTests
         Assert.Equal(TodayLines, Forms.FormMain.ListBoxLogging.Items.Cast(Of String).ToArray)
         Assert.Equal(2, Forms.FormMain.ListBoxLogging.Items.Count)
     End Sub
+
+    <Fact>
+    Public Sub LogEditHandsTodaysLogToTheEditorAndWaitsForIt()
+        Dim Form As FormAction = OpenFormAction()
+        LoggingOut("test", ProgramTitle, "■Meeting")
+
+        Form.ButtonLogEdit.PerformClick()
+        Assert.Equal("code.exe " & LoggingPathName & "\" & LoggingFileName, File.ReadAllLines(StubCalls).Single)
+        Assert.True(Forms.FormMain.TimerInterval.Enabled)
+        Assert.True(Forms.FormMain.CheckBoxLoggingOut.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub CtrlLogEditExtractsTheActionLinesGroupedByAction()
+        Dim Form As FormAction = OpenFormAction()
+        For Each Action As String In {"■Meeting", "■Meeting", "□Logging", "■Mail"}
+            LoggingOut("test", ProgramTitle, Action)
+        Next
+        Dim Lines As String() = TodayLines()
+
+        GetType(FormAction).GetField("CtrlKyeLogEditFlag", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(Form, True)
+        Form.ButtonLogEdit.PerformClick()
+        Dim Extract As String = Path.Combine(Desktop, "LoggingAction.txt")
+        Assert.Equal(vbCrLf & Lines(0) & vbCrLf & Lines(1) & vbCrLf & vbCrLf & Lines(3) & vbCrLf,
+                     File.ReadAllText(Extract, Encoding.GetEncoding("Shift_JIS")))
+        Pump(1500)
+        Assert.Equal("code.exe " & Desktop & "\LoggingAction.txt", File.ReadAllLines(StubCalls).Single)
+    End Sub
 End Class

@@ -14,12 +14,25 @@ Public MustInherit Class FormTestBase
 
     Protected ReadOnly Home As String = Path.Combine(Path.GetTempPath(), "AsProcessTitleGetTest" & Guid.NewGuid.ToString("N"))
     Protected ReadOnly LogFolder As String = Path.Combine(Home, "AsProcessTitleGet", "Logging")
+    Protected ReadOnly StubCalls As String = Path.Combine(Home, "stub-calls.log")
+    Protected ReadOnly Desktop As String = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
 
     Protected Sub New()
         Directory.CreateDirectory(Home)
         Environment.SetEnvironmentVariable("USERPROFILE", Home)
         Environment.SetEnvironmentVariable("UserName", "tester")
         UserName = "tester"
+        ' The stand-ins in stubs/, found where README's start command puts them.
+        Dim Stubs As String = AppContext.BaseDirectory
+        Do Until Directory.Exists(Path.Combine(Stubs, "stubs"))
+            Stubs = Path.GetDirectoryName(Stubs.TrimEnd(Path.DirectorySeparatorChar))
+        Loop
+        Stubs = Path.Combine(Stubs, "stubs")
+        Environment.SetEnvironmentVariable("ProgramW6432", Path.Combine(Stubs, "ProgramW6432"))
+        Environment.SetEnvironmentVariable("SystemRoot", Path.Combine(Stubs, "SystemRoot"))
+        Environment.SetEnvironmentVariable("PATH", Path.Combine(Stubs, "path") & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
+        Environment.SetEnvironmentVariable("STUB_CALLS", StubCalls)
+        Directory.CreateDirectory(Desktop)
         Settings.Reset()
         ActionNumber = ""
         ActionNumberHozon = -1
