@@ -185,6 +185,7 @@ Public Class FormActionTests
         Dim Extract As String = Path.Combine(Desktop, "LoggingAction.txt")
         Assert.Equal(vbCrLf & Lines(0) & vbCrLf & Lines(1) & vbCrLf & vbCrLf & Lines(3) & vbCrLf,
                      File.ReadAllText(Extract, Encoding.GetEncoding("Shift_JIS")))
+        File.Delete(Extract)
         Pump(1500)
         Assert.Equal("code.exe " & Desktop & "\LoggingAction.txt", File.ReadAllLines(StubCalls).Single)
     End Sub
