@@ -36,7 +36,8 @@ Module ModuleLogOutPseudo
         LoggingFileName = DialogTitlePrefix & "AsProcessTitleGet LoggingOut " & ComputerName & " " & UserName & " " & Format(Now, "yyyy_MM_dd") & " " & DayOfWeek & ".csv"
         Dim TargetFileName As String = LoggingFileName
         If DateYesterday <> "" Then TargetFileName = DateYesterday
-        If PrintFile = "" Then PrintFile = Format(Now, "yyyy/MM/dd") & " " & DayOfWeek & " " & Format(Now, "HH:mm:ss.fff")
+        Dim TimeNow As Date = Now
+        If PrintFile = "" Then PrintFile = Format(TimeNow, "yyyy/MM/dd") & " " & DayOfWeek & " " & Format(TimeNow, "HH:mm:ss.fff")
         File.AppendAllText(Path.Combine(LoggingPathName, TargetFileName),
                            PrintFile & "," & Title & "," & Action & vbCrLf,
                            Encoding.GetEncoding("Shift_JIS"))

@@ -37,9 +37,10 @@ Module ModuleLogOut
             TargetFileName = DateYesterday
         End If
         If PrintFile = "" Then
-            PrintFile = Format(Now, "yyyy/MM/dd") & " " &
-                Now.ToString("ddd", CultureInfo.CreateSpecificCulture("en-US")) & " " &
-                Format(Now, "HH:mm:ss.fff")
+            Dim TimeNow As Date = Now
+            PrintFile = Format(TimeNow, "yyyy/MM/dd") & " " &
+                TimeNow.ToString("ddd", CultureInfo.CreateSpecificCulture("en-US")) & " " &
+                Format(TimeNow, "HH:mm:ss.fff")
         End If
 
         File.AppendAllText(Path.Combine(LoggingPathName, TargetFileName),
