@@ -52,7 +52,10 @@ Public Class FormActionTests
         Form.Button03.PerformClick()
         Assert.Equal(Color.Yellow, Form.Button03.BackColor)
         Assert.Equal(StrConv("    2", VbStrConv.Wide) & " Sec", Form.Button03.Text)
-        Pump(3500)
+        For Waited As Integer = 1 To 50
+            Pump(200)
+            If ActionNumber = "" Then Exit For
+        Next
         Assert.Equal("", ActionNumber)
         Assert.Equal("Break", Form.Button03.Text)
         Assert.EndsWith(",AsProcessTitleGet,■Break", TodayLines.Last)

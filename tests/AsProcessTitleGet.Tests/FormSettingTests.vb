@@ -86,10 +86,14 @@ Public Class FormSettingTests
         Form.ButtonFolder.Visible = True
         Form.ButtonViewer.PerformClick()
         Form.ButtonFolder.PerformClick()
-        Pump(1500)
-        Dim Calls As String() = File.ReadAllLines(StubCalls)
-        Dim UserConfig As String = Calls(0).Substring(Len("NotePad.EXE "))
+        For Waited As Integer = 1 To 50
+            Pump(200)
+            If File.Exists(StubCalls) AndAlso File.ReadAllLines(StubCalls).Length = 2 Then Exit For
+        Next
+        ' Neither click waits for its program, so the two lines may come in either order.
+        Dim Calls As String() = File.ReadAllLines(StubCalls).OrderBy(Function(Line) Line, StringComparer.Ordinal).ToArray
+        Dim UserConfig As String = Calls(1).Substring(Len("NotePad.EXE "))
         Assert.EndsWith("user.config", UserConfig)
-        Assert.Equal({"NotePad.EXE " & UserConfig, "EXPLORER.EXE /select," & UserConfig}, Calls)
+        Assert.Equal({"EXPLORER.EXE /select," & UserConfig, "NotePad.EXE " & UserConfig}, Calls)
     End Sub
 End Class
