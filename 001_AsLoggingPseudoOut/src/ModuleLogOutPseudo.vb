@@ -33,10 +33,10 @@ Module ModuleLogOutPseudo
                                 ByVal Action As String,
                                 ByVal PrintFile As String,
                                 ByVal DateYesterday As String)
-        LoggingFileName = DialogTitlePrefix & "AsProcessTitleGet LoggingOut " & ComputerName & " " & UserName & " " & Format(Now, "yyyy_MM_dd") & " " & DayOfWeek & ".csv"
+        Dim TimeNow As Date = Now
+        LoggingFileName = DialogTitlePrefix & "AsProcessTitleGet LoggingOut " & ComputerName & " " & UserName & " " & Format(TimeNow, "yyyy_MM_dd") & " " & DayOfWeek & ".csv"
         Dim TargetFileName As String = LoggingFileName
         If DateYesterday <> "" Then TargetFileName = DateYesterday
-        Dim TimeNow As Date = Now
         If PrintFile = "" Then PrintFile = Format(TimeNow, "yyyy/MM/dd") & " " & DayOfWeek & " " & Format(TimeNow, "HH:mm:ss.fff")
         File.AppendAllText(Path.Combine(LoggingPathName, TargetFileName),
                            PrintFile & "," & Title & "," & Action & vbCrLf,

@@ -9,12 +9,16 @@ Imports System.Text
 Module ModuleLogOut
 
     ''' <summary>
-    ''' Today's log file name, the one FormAction.LoggingFileNameGet searches for by its date.
+    ''' Today's log file name (or that of the day given), the one FormAction.LoggingFileNameGet
+    ''' searches for by its date.
     ''' </summary>
-    Public Function LoggingFileNameToday() As String
+    Public Function LoggingFileNameToday(Optional ByVal Day As Date = Nothing) As String
 
+        If Day = Nothing Then
+            Day = Now
+        End If
         Return DialogTitlePrefix & ProgramTitle & " LoggingOut " & ComputerName & " " & UserName & " " &
-            Format(Now, "yyyy_MM_dd") & " " & Now.ToString("ddd", CultureInfo.CreateSpecificCulture("en-US")) & ".csv"
+            Format(Day, "yyyy_MM_dd") & " " & Day.ToString("ddd", CultureInfo.CreateSpecificCulture("en-US")) & ".csv"
 
     End Function
 
@@ -31,13 +35,14 @@ Module ModuleLogOut
         Optional DateYesterday As String = ""
     )
 
-        LoggingFileName = LoggingFileNameToday()
+        ' One reading of the clock names the file and stamps the line, so both give the same day.
+        Dim TimeNow As Date = Now
+        LoggingFileName = LoggingFileNameToday(TimeNow)
         Dim TargetFileName As String = LoggingFileName
         If DateYesterday <> "" Then
             TargetFileName = DateYesterday
         End If
         If PrintFile = "" Then
-            Dim TimeNow As Date = Now
             PrintFile = Format(TimeNow, "yyyy/MM/dd") & " " &
                 TimeNow.ToString("ddd", CultureInfo.CreateSpecificCulture("en-US")) & " " &
                 Format(TimeNow, "HH:mm:ss.fff")
