@@ -102,6 +102,8 @@ Public Class FormAction
     ''' </summary>
     Private Sub FormAction_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
+        ' Mono raises Load again when ShowInTaskbar changes; ThisFormName is "" only until the first Load.
+        If ThisFormName <> "" Then Exit Sub
         ThisFormName = MyBase.Name
         Dim ThisProcedureName As String = ThisFormName & "." & System.Reflection.MethodBase.GetCurrentMethod().Name
 

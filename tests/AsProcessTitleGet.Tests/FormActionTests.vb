@@ -74,6 +74,18 @@ Public Class FormActionTests
     End Sub
 
     <Fact>
+    Public Sub WithTaskbarCheckedAStartAndACancelWriteOneLineEach()
+        Dim Form As FormAction = OpenFormAction()
+        Form.ComboBoxBank.SelectedIndex = 1
+        Form.CheckBoxTaskbar.Checked = True
+
+        Form.Button01.PerformClick()
+        Form.Button39.PerformClick()
+        Assert.Equal({"■Study", "■Study"}, TodayLines.Select(Function(Line) Line.Split(","c).Last))
+        Assert.Equal({"Bank = B", "Reading", "Study"}, {Form.LabelBank.Text, Form.Button00.Text, Form.Button01.Text})
+    End Sub
+
+    <Fact>
     Public Sub TheKeypadWritesAPastRangeInFiveMinuteSteps()
         Dim Form As FormAction = OpenFormAction()
 
