@@ -10,16 +10,23 @@ Imports Xunit
 ''' </summary>
 Public Class ProgramRunTests
     Private ReadOnly ProgramPath As String = Path.Combine(AppContext.BaseDirectory, "AsLoggingPseudoOut.exe")
+    ''' <summary>
+    ''' README's start: a copy of Mono named after the program. A run of plain "mono" is named
+    ''' "mono-sgen", and the second-instance check would never see it.
+    ''' </summary>
+    Private ReadOnly NamedMono As String = Path.Combine(AppContext.BaseDirectory, "AsLoggingPseudoOut")
     Private ReadOnly TracePath As String = Path.Combine(AppContext.BaseDirectory, "AsLoggingPseudoOut.log")
     Private ReadOnly LogFolder As String = Path.Combine(Path.GetTempPath(), "AsLoggingPseudoOutTest" & Guid.NewGuid.ToString("N"))
 
     Public Sub New()
         Directory.CreateDirectory(LogFolder)
         File.Delete(TracePath)
+        ' The test host runs under Mono, so its own binary is the one to copy.
+        If Not File.Exists(NamedMono) Then File.Copy("/proc/self/exe", NamedMono)
     End Sub
 
     Private Function Start(ParamArray Arguments() As String) As Process
-        Dim Info As New ProcessStartInfo("mono", """" & ProgramPath & """ " & String.Join(" ", Arguments.Select(Function(a) """" & a & """")))
+        Dim Info As New ProcessStartInfo(NamedMono, """" & ProgramPath & """ " & String.Join(" ", Arguments.Select(Function(a) """" & a & """")))
         Info.UseShellExecute = False
         Info.EnvironmentVariables("UserName") = "tester"
         Info.EnvironmentVariables("AS_TEST_FOLDER") = LogFolder
@@ -60,21 +67,42 @@ Public Class ProgramRunTests
         Assert.Empty(Directory.GetFileSystemEntries(LogFolder))
     End Sub
 
-    <Fact>
-    Public Sub ShowKeepsTheFormOpenAfterTheEntry()
-        Using Program As Process = Start(LogFolder, "Shown", "/Show", "/LogOut")
+    ''' <summary>
+    ''' Starts a /Show run, waits until its form is open, runs Body, then ends that run by its own
+    ''' process id.
+    ''' </summary>
+    Private Sub WhileShown(Action As String, Body As Action(Of Process))
+        Using Program As Process = Start(LogFolder, Action, "/Show", "/LogOut")
             Try
                 Dim Deadline As Date = Now.AddSeconds(60)
                 Do Until TraceText.Contains("FormMain Show and waiting.") OrElse Now > Deadline OrElse Program.HasExited
                     Threading.Thread.Sleep(200)
                 Loop
                 Assert.Contains("FormMain Show and waiting.", TraceText)
-                Assert.False(Program.WaitForExit(1000), "the form should stay open")
-                Assert.EndsWith(",Shown", File.ReadAllText(Directory.GetFiles(LogFolder).Single).TrimEnd)
+                Body(Program)
             Finally
                 If Not Program.HasExited Then Program.Kill()
                 Program.WaitForExit()
             End Try
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ShowKeepsTheFormOpenAfterTheEntry()
+        WhileShown("Shown",
+            Sub(Program)
+                Assert.False(Program.WaitForExit(1000), "the form should stay open")
+                Assert.EndsWith(",Shown", File.ReadAllText(Directory.GetFiles(LogFolder).Single).TrimEnd)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ASecondRunWhileOneIsOpenWritesNoEntry()
+        WhileShown("First",
+            Sub(Program)
+                RunToEnd(LogFolder, "Second")
+                Assert.Contains("既に起動されてます。    多重起動はできません。", TraceText)
+                Assert.EndsWith(",First", File.ReadAllText(Directory.GetFiles(LogFolder).Single).TrimEnd)
+            End Sub)
     End Sub
 End Class
