@@ -453,7 +453,9 @@ Public Class FormAction
                 ShowInTaskbar = False
             Else
                 Text = Trim(ActionPrifix & ButtonNameArray(ActionNumber))
-                ShowInTaskbar = CheckBoxTaskbar.Checked
+                ' Mono recreates the window for this change; made during Load it leaves a dead one
+                ' behind, so the change waits until Load has finished.
+                BeginInvoke(Sub() ShowInTaskbar = CheckBoxTaskbar.Checked)
             End If
         End If
         If LineDetailFlag Then
@@ -1213,7 +1215,8 @@ Public Class FormAction
                 ButtonLogEdit.Enabled = True
             Else
                 Text = Trim(ActionPrifix & ButtonNameArray(ActionNumber))
-                ShowInTaskbar = CheckBoxTaskbar.Checked
+                ' Waits until Load has finished, as at the end of ButtonUpdate_Click (Mono).
+                BeginInvoke(Sub() ShowInTaskbar = CheckBoxTaskbar.Checked)
                 ButtonLogEdit.Enabled = False
                 ButtonLogEdit.BackColor = Color.FromKnownColor(KnownColor.Control)
             End If

@@ -165,6 +165,19 @@ Public Class FormActionTests
     End Sub
 
     <Fact>
+    Public Sub AnActionRestoredWithTaskbarCheckedReturnsToFormMain()
+        Settings.ActionNumber = "01"
+        Settings.Taskbar = True
+        Settings.Save()
+
+        Dim Form As FormAction = OpenFormAction()
+        Pump(500)
+        Form.ButtonReturn.PerformClick()
+        Pump(500)
+        Assert.True(Forms.FormMain.Visible)
+    End Sub
+
+    <Fact>
     Public Sub ReturnBringsBackFormMainWithTodaysLines()
         Dim Form As FormAction = OpenFormAction()
         Form.Button00.PerformClick()

@@ -33,6 +33,9 @@ Public MustInherit Class FormTestBase
         Environment.SetEnvironmentVariable("PATH", Path.Combine(Stubs, "path") & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
         Environment.SetEnvironmentVariable("STUB_CALLS", StubCalls)
         Directory.CreateDirectory(Desktop)
+        ' Mono's Reset reaches only the values already loaded (none after a Reload, as Return
+        ' does); reading one setting loads them all.
+        Dim Loaded As Object = Settings.Item("ActionNumber")
         Settings.Reset()
         ActionNumber = ""
         ActionNumberHozon = -1
