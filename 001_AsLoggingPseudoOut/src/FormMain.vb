@@ -58,7 +58,7 @@ Public Class FormMain
                 DialogMessage = "既に起動されてます。" & vbNewLine & vbNewLine _
                      & "    多重起動はできません。"
                 Call LogErrorOut(ThisMethodName, "ModuleName = " + ThisMethodName)
-                Call LogErrorOut(ThisMethodName, "ModuleName = " + ThisMethodName)
+                Call LogErrorOut(ThisMethodName, "             " + DialogMessage)
                 Call LogErrorOut(ThisMethodName, "             Line number = 55 , " & FuncCurrentLineNumberGet(55))
                 ' The dialog appears only when the form is shown; unattended runs only log, so
                 ' they never wait for input.

@@ -67,7 +67,7 @@ Module FunctionEnvironmentCharacterChange
                     DialogMessage += vbCrLf + "      CallModule = " + CallModule
                     DialogMessage += vbCrLf + "OriginalPathName = " + OriginalPathName
                     DialogMessage += vbCrLf + "   OptionMessage = " + OptionMessage
-                    DialogMessage += vbCrLf + "       CallCount = " + CallCount.ToString + CStr(CallCount + 1)
+                    DialogMessage += vbCrLf + "       CallCount = " + CallCount.ToString
                     DialogMessage += vbCrLf + "      ErrorCount = " + ErrorCount.ToString
                     DialogMessage += vbCrLf
                     DialogMessage += vbCrLf + "環境変数の展開に失敗しました。"
@@ -117,7 +117,7 @@ Module FunctionEnvironmentCharacterChange
                     DialogMessage += vbCrLf + "      CallModule = " + CallModule
                     DialogMessage += vbCrLf + "OriginalPathName = " + OriginalPathName
                     DialogMessage += vbCrLf + "   OptionMessage = " + OptionMessage
-                    DialogMessage += vbCrLf + "       CallCount = " + CallCount.ToString + CStr(CallCount + 1)
+                    DialogMessage += vbCrLf + "       CallCount = " + CallCount.ToString
                     DialogMessage += vbCrLf + "      ErrorCount = " + ErrorCount.ToString
                     DialogMessage += vbCrLf
                     DialogMessage += vbCrLf + "環境変数の展開に失敗しました。"
@@ -166,7 +166,7 @@ Module FunctionEnvironmentCharacterChange
                     DialogMessage += vbCrLf + "      CallModule = " + CallModule
                     DialogMessage += vbCrLf + "OriginalPathName = " + OriginalPathName
                     DialogMessage += vbCrLf + "   OptionMessage = " + OptionMessage
-                    DialogMessage += vbCrLf + "       CallCount = " + CallCount.ToString + CStr(CallCount + 1)
+                    DialogMessage += vbCrLf + "       CallCount = " + CallCount.ToString
                     DialogMessage += vbCrLf + "      ErrorCount = " + ErrorCount.ToString
                     DialogMessage += vbCrLf
                     DialogMessage += vbCrLf + "環境変数の展開に失敗しました。"

@@ -40,9 +40,9 @@ Module FunctionFolderResolution
         RecordString = ""
         If Left(ParamPathName, 2) = "\\" = True Then                    '先頭に "\\" を発見？
             ' For a UNC path the first line is "\\server", and the rest keeps its leading
-            ' backslash, e.g. "\share\dir".
-            RecordString = HeadTitle + Left(ParamPathName, InStr(3, ParamPathName, "\") - 1) + vbCrLf                     'UNCパス名用の見出し＋ CrLf
-            ParamPathName = Right(ParamPathName, Len(ParamPathName) - InStr(3, ParamPathName, "\") + 1)
+            ' backslash, e.g. "\share\dir". A path of the server alone leaves nothing.
+            RecordString = HeadTitle + Left(ParamPathName, InStr(3, ParamPathName & "\", "\") - 1) + vbCrLf                     'UNCパス名用の見出し＋ CrLf
+            ParamPathName = Right(ParamPathName, Len(ParamPathName) - InStr(3, ParamPathName & "\", "\") + 1)
             GoTo Step1
         Else
             ' Searching from the fourth character keeps a drive root such as "C:\" on the same

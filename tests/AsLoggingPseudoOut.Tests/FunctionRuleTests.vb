@@ -5,6 +5,7 @@ Public Class FunctionRuleTests
     <Theory>
     <InlineData("C:\a\b\c", "C:\a|         \b|           \c")>
     <InlineData("\\srv\share\dir", "\\srv|         \share|           \dir")>
+    <InlineData("\\srv", "\\srv|         ")>
     <InlineData("C:\a", "C:\a|         ")>
     <InlineData("plain", ">plain")>
     Public Sub FolderResolutionPutsOneFolderPerLine(Target As String, Expected As String)
