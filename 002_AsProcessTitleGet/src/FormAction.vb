@@ -9,8 +9,8 @@ Imports System.Threading
 Public Class FormAction
     Dim ThisFormName As String = ""
     ''' <summary>
-    ''' Formatted once when the form is created. The en-US culture keeps the abbreviation English
-    ''' whatever the system culture is.
+    ''' Formatted when the form is created and again for each keypad write for today. The en-US
+    ''' culture keeps the abbreviation English whatever the system culture is.
     ''' </summary>
     Public DayOfWeek As String = Now.ToString("ddd", System.Globalization.CultureInfo.CreateSpecificCulture("en-US"))
     Dim ButtonControlArray() As Button
@@ -119,6 +119,7 @@ Public Class FormAction
             Dim RectLimit As New Bitmap(Screen.PrimaryScreen.Bounds.Width,
                                         Screen.PrimaryScreen.Bounds.Height)
             MaximumSize = RectLimit.Size
+            RectLimit.Dispose()
         End If
         ' Offers to move the form to 300,300 when the saved position is at or left of
         ' WindowLimitX, or at or above the top edge.
@@ -1091,8 +1092,11 @@ Public Class FormAction
             Mid(DateForWrite, 8, 1) = "/"
         Else
             DateYesterday = ""
-            ' Today's stamp is "yyyy/MM/dd" plus the English day abbreviation held in DayOfWeek.
-            DateForWrite = Format(Now(), "yyyy/MM/dd") & " " & DayOfWeek
+            ' Today's stamp is "yyyy/MM/dd" plus the English day abbreviation held in DayOfWeek,
+            ' both from one reading of the clock.
+            Dim WriteDate As Date = Now()
+            DayOfWeek = WriteDate.ToString("ddd", System.Globalization.CultureInfo.CreateSpecificCulture("en-US"))
+            DateForWrite = Format(WriteDate, "yyyy/MM/dd") & " " & DayOfWeek
         End If
         ' Space(7) pads the time column. Every line written below uses the same layout.
         PrintFile = DateForWrite & " " & Strings.Left(Hajime, 2) & ":" & Strings.Right(Hajime, 2) & Space(7)
@@ -1195,10 +1199,11 @@ Public Class FormAction
         Else
             ButtonControlArray(ActionNumber).Text = ButtonNameArray(ActionNumber)
         End If
-        ' At zero the name is restored, and button 39 ends the action as if it had been clicked.
+        ' At zero the name is restored, and button 39's handler ends the action. It is called
+        ' directly, because PerformClick does nothing while the form is hidden in the tray.
         If TimerRemainingCount <= 0 Then
             ButtonControlArray(ActionNumber).Text = ButtonNameArray(ActionNumber)
-            Button39.PerformClick()
+            ButtonUpdate_Click(Button39, EventArgs.Empty)
         End If
 
     End Sub

@@ -65,11 +65,10 @@ Public Class FormSetting
         If Me.MaximizeBox Then                        '    拡大を許可
             Dim bmp As New Bitmap(Screen.PrimaryScreen.Bounds.Width, Screen.PrimaryScreen.Bounds.Height)
             Me.MaximumSize = bmp.Size                     '    画面の最大サイズ設定
+            bmp.Dispose()
         End If
 
         If Me.Left <= WindowLimitX Or Me.Top <= 0 Then
-            Stop
-            Stop
             DialogMessage = "フォームの表示位置は次のとおりです。" _
             & vbCrLf & vbCrLf & "    FoemSetting.Left,Top = " & Me.Left & "," & Me.Top _
             & vbCrLf & vbCrLf & "     はい(Y)" & vbTab & " 300,300 にします。" _
@@ -273,12 +272,13 @@ Public Class FormSetting
         Dim BrankValue2 As String = ""
         Dim ReadCount As Integer = 0
         Dim SettingCount As Integer = 0
-        Dim inportfile As System.IO.StreamReader = New System.IO.StreamReader(SettingPathFileName, System.Text.Encoding.GetEncoding("UTF-8"))
-        ' Both CSV files are overwritten on every export, written in Shift_JIS, and receive the
-        ' same name,value lines with no quoting.
-        Dim exportfile As System.IO.StreamWriter = New System.IO.StreamWriter(ExportPathFileName, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
-        Dim inportfile2 As System.IO.StreamWriter = New System.IO.StreamWriter(InportPathFileName, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
+        ' Opening the files is inside the Try, so a CSV locked by its editor takes the error path.
         Try
+            Dim inportfile As System.IO.StreamReader = New System.IO.StreamReader(SettingPathFileName, System.Text.Encoding.GetEncoding("UTF-8"))
+            ' Both CSV files are overwritten on every export, written in Shift_JIS, and receive the
+            ' same name,value lines with no quoting.
+            Dim exportfile As System.IO.StreamWriter = New System.IO.StreamWriter(ExportPathFileName, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
+            Dim inportfile2 As System.IO.StreamWriter = New System.IO.StreamWriter(InportPathFileName, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
             While inportfile.Peek() > -1
 
                 RecordData = inportfile.ReadLine
@@ -290,15 +290,15 @@ Public Class FormSetting
                     If RecordData = BrankValue Then
                         FindValue = ""
                     Else
-                        FindValue = Mid(RecordData, ValueStartLen + 1, InStr(ValueStartLen + 2, RecordData, "<") - ValueStartLen - 1)
+                        FindValue = Mid(RecordData, ValueStartLen + 1, InStr(ValueStartLen + 1, RecordData & "<", "<") - ValueStartLen - 1)
                     End If
 
                     ' The exported value is the live My.Settings value, which replaces the text
                     ' parsed from the file just above. Grid edits not yet saved are therefore
                     ' exported too.
                     FindValue = My.Settings(SearchSettingName)
-                    ' A value containing a double quote gets a leading apostrophe. Import does not
-                    ' remove it, so the apostrophe comes back as part of the text.
+                    ' A value containing a double quote gets a leading apostrophe, which Import
+                    ' removes again.
                     If InStr(FindValue, """") Then
                         FindValue = "'" & FindValue
                     End If
@@ -440,6 +440,8 @@ Public Class FormSetting
                 ' and the value "a,b". A setting name therefore cannot contain a comma.
                 FindString = Strings.Left(RecordData, InStr(RecordData, ",") - 1)
                 FindValue = Strings.Right(RecordData, Len(RecordData) - InStr(RecordData, ","))
+                ' Drops the apostrophe that Export puts before a value containing a double quote.
+                If Strings.Left(FindValue, 1) = "'" And InStr(FindValue, """") > 0 Then FindValue = Mid(FindValue, 2)
             End If
 
             LabelInportData.Text = "InportData " & ReadCount.ToString & " '" & RecordData & "'"
@@ -489,6 +491,7 @@ Public Class FormSetting
                         & vbCrLf & vbCrLf & ex.Message
                     SettingErrorLog(CallModule, DialogMessage)
                     DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel, DialogTitle)
+                    If DialogAnswer = vbCancel Then End
 
                     If ErrorLogOutFlag = False Then
                         DialogMessage = DialogMessage & vbCrLf & vbCrLf _
@@ -515,6 +518,7 @@ Public Class FormSetting
                         & vbCrLf & vbCrLf & ex.Message
                     SettingErrorLog(CallModule, DialogMessage)
                     DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel, DialogTitle)
+                    If DialogAnswer = vbCancel Then End
                     If ErrorLogOutFlag = False Then
                         DialogMessage = DialogMessage & vbCrLf & vbCrLf _
                             & "デスクトップにエラー内容を出力して処理を継続します。"
@@ -564,6 +568,7 @@ Public Class FormSetting
                             & vbCrLf & vbCrLf & ex.Message
                         SettingErrorLog(CallModule, DialogMessage)
                         DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel, DialogTitle)
+                        If DialogAnswer = vbCancel Then End
                         If ErrorLogOutFlag = False Then
                             DialogMessage = DialogMessage & vbCrLf & vbCrLf _
                                 & "デスクトップにエラー内容を出力して処理を継続します。"
@@ -661,6 +666,7 @@ Public Class FormSetting
                             & vbCrLf & vbCrLf & ex.Message
                         DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel, DialogTitle)
                         SettingErrorLog(CallModule, DialogMessage)
+                        If DialogAnswer = vbCancel Then End
                         If ErrorLogOutFlag = False Then
                             DialogMessage = DialogMessage & vbCrLf & vbCrLf _
                                 & "デスクトップにエラー内容を出力して処理を継続します。"

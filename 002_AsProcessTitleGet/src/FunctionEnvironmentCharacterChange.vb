@@ -90,7 +90,7 @@ Module FunctionEnvironmentCharacterChange
                         "      CallModule = " & CallModule & vbCrLf &
                         "OriginalPathName = " & OriginalPathName & vbCrLf &
                         "        ItemName = " & ItemName & vbCrLf &
-                        "       CallCount = " & CallCount.ToString & "" & CallCount + 1 & vbCrLf &
+                        "       CallCount = " & CallCount.ToString & vbCrLf &
                         "      ErrorCount = " & ErrorCount.ToString & vbCrLf &
                         vbCrLf &
                         "環境変数の展開に失敗しました。" & vbCrLf &
@@ -160,7 +160,7 @@ Module FunctionEnvironmentCharacterChange
                     "      CallModule = " & CallModule & vbCrLf &
                     "OriginalPathName = " & OriginalPathName & vbCrLf &
                     "        ItemName = " & ItemName & vbCrLf &
-                    "       CallCount = " & CallCount.ToString & "" & CallCount + 1 & vbCrLf &
+                    "       CallCount = " & CallCount.ToString & vbCrLf &
                     "      ErrorCount = " & ErrorCount.ToString & vbCrLf &
                     vbCrLf &
                     "環境変数の展開に失敗しました。" & vbCrLf &
@@ -229,7 +229,7 @@ Module FunctionEnvironmentCharacterChange
                     "      CallModule = " & CallModule & vbCrLf &
                     "OriginalPathName = " & OriginalPathName & vbCrLf &
                     "        ItemName = " & ItemName & vbCrLf &
-                    "       CallCount = " & CallCount.ToString & "" & CallCount + 1 & vbCrLf &
+                    "       CallCount = " & CallCount.ToString & vbCrLf &
                     "      ErrorCount = " & ErrorCount.ToString & vbCrLf &
                     vbCrLf &
                     "環境変数の展開に失敗しました。" & vbCrLf &

@@ -53,15 +53,16 @@ Module FunctionFolderResolution
         FolderAll =
             TargetPathName
 
-        ' For a UNC path the first line is the "\\server" part.
+        ' For a UNC path the first line is the "\\server" part. A path of the server alone
+        ' leaves nothing after it.
         If Left(FolderAll, 2) = "\\" Then
             '   ワークグループ名
             FolderData =
                 HeadTitle &
-                Left(FolderAll, InStr(3, FolderAll, "\") - 1) & vbCrLf
+                Left(FolderAll, InStr(3, FolderAll & "\", "\") - 1) & vbCrLf
 
             FolderAll =
-                Right(FolderAll, Len(FolderAll) - InStr(3, FolderAll, "\") + 1)
+                Right(FolderAll, Len(FolderAll) - InStr(3, FolderAll & "\", "\") + 1)
         Else
             ' Starting the search at position 4 keeps a drive root with the first folder. With
             ' TabSpace and HeadSpace both 2, "C:\a\b" gives "C:\a" and then "    \b".

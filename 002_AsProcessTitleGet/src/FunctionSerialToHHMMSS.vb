@@ -31,10 +31,9 @@ Module FunctionSerialToHHMMSS
 
         Select Case FormatType
             Case "HH:MM:SS"
-                ' Padding keeps only the last two characters, so hours of 100 or more lose their
-                ' leading digits.
+                ' Hours are padded to at least two digits, so 100 hours or more keep every digit.
                 HourString =
-                    Right("0" & HourData.ToString, 2)
+                    HourData.ToString("00")
 
                 MinuteString =
                     Right("0" & MinuteData.ToString, 2)

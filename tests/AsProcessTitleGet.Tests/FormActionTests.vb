@@ -45,13 +45,15 @@ Public Class FormActionTests
     End Sub
 
     <Fact>
-    Public Sub ACancelTimeCountsDownOnTheButtonAndStopsAtZero()
+    Public Sub ACancelTimeCountsDownOnTheButtonAndStopsAtZeroEvenInTheTray()
         Settings.ButtonTextA03 = "Break,2"
         Dim Form As FormAction = OpenFormAction()
 
         Form.Button03.PerformClick()
         Assert.Equal(Color.Yellow, Form.Button03.BackColor)
         Assert.Equal(StrConv("    2", VbStrConv.Wide) & " Sec", Form.Button03.Text)
+        Form.ButtonHide.PerformClick()
+        Assert.False(Form.Visible)
         For Waited As Integer = 1 To 50
             Pump(200)
             If ActionNumber = "" Then Exit For

@@ -42,9 +42,15 @@ Public Class FormSettingTests
     Public Sub ExportWritesEverySettingFromTheConfigIntoBothCsvs()
         Dim Form As FormSetting = OpenFormSetting()
         Settings.BankNameC = "Exported"
+        ' A value may span lines in the config, as Mono writes an empty one.
+        Dim Config As String = Path.Combine(Home, "AsProcessTitleGet.exe.config")
+        File.WriteAllText(Config, File.ReadAllText(ExecuteFile(".exe.config")).Replace("<value>Bank D</value>", "<value>" & vbLf & Space(16) & "</value>"))
+        GetType(FormSetting).GetField("SettingPathFileName", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(Form, Config)
         Dim Answered = AnswerDialogs("No")
+        Dim ErrorAnswered = AnswerDialogs("OK")
 
         Form.ButtonExport.PerformClick()
+        Assert.Equal(0, ErrorAnswered())
         Assert.Equal(1, Answered())
         Dim Lines As String() = File.ReadAllLines(ExecuteFile(".Setting.Export.csv"), Encoding.GetEncoding("Shift_JIS"))
         Assert.Equal(Settings.Properties.Count, Lines.Length)
@@ -58,7 +64,7 @@ Public Class FormSettingTests
     Public Sub ImportSetsEachTypeAndLogsALineWithoutComma()
         Dim ErrorLogsBefore As String() = Directory.GetFiles(Desktop, "* SettingErrorLog.txt")
         File.WriteAllLines(ExecuteFile(".Setting.Inport.csv"),
-                           {"BankNameB,Project", "Taskbar,TRUE", "FormAction_Top,250", "no comma here", "ButtonTextB02,Call,30"},
+                           {"BankNameB,Project", "Taskbar,TRUE", "FormAction_Top,250", "no comma here", "ButtonTextB02,Call,30", "BankNameC,'Say ""Hi"""},
                            Encoding.GetEncoding("Shift_JIS"))
         Dim Form As FormSetting = OpenFormSetting()
         Dim Answered = AnswerDialogs("Yes", "Yes", "OK", "No", "OK")
@@ -66,8 +72,9 @@ Public Class FormSettingTests
         Form.ButtonInport.PerformClick()
         Assert.Equal(5, Answered())
         Settings.Reload()
-        Assert.Equal({"Project", "True", "250", "Call,30"},
-                     {Settings.BankNameB, Settings.Taskbar.ToString, Settings.FormAction_Top.ToString, Settings.ButtonTextB02})
+        ' The apostrophe that Export puts before a double quote is dropped again.
+        Assert.Equal({"Project", "True", "250", "Call,30", "Say ""Hi"""},
+                     {Settings.BankNameB, Settings.Taskbar.ToString, Settings.FormAction_Top.ToString, Settings.ButtonTextB02, Settings.BankNameC})
         Assert.Equal("ReStart", Form.ButtonReStart.Text)
 
         Dim ErrorLog As String = Directory.GetFiles(Desktop, "* SettingErrorLog.txt").Except(ErrorLogsBefore).Single
