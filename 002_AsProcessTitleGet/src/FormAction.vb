@@ -517,7 +517,7 @@ Public Class FormAction
     ''' <summary>
     ''' Saves the bounds only in the Normal state, so minimised coordinates are never stored.
     ''' </summary>
-    Private Sub FormMain_ResizeEnd(sender As Object, e As EventArgs) Handles MyBase.ResizeEnd
+    Private Sub FormAction_ResizeEnd(sender As Object, e As EventArgs) Handles MyBase.ResizeEnd
 
         Dim ThisProcedureName As String = ThisFormName & "." & System.Reflection.MethodBase.GetCurrentMethod().Name
 

@@ -52,7 +52,7 @@ Public Class FormSetting
         Text = DialogTitle & Text                     '    表示されるキャプションにタイトルをセット
 
         ' Bounds come from settings named after the form, such as "FormSetting_Left". Each of
-        ' these keys must exist as a setting, and FormMain_ResizeEnd writes the same keys.
+        ' these keys must exist as a setting, and FormSetting_ResizeEnd writes the same keys.
         Me.Left = My.Settings.Item(Me.Name & "_Left")           '    Form left position
         Me.Top = My.Settings.Item(Me.Name & "_Top")           '    Form top position
         Me.Width = My.Settings.Item(Me.Name & "_Width")         '    Form with size
@@ -142,8 +142,8 @@ Public Class FormSetting
         ButtonSave.Enabled = False
 
         ' With FormSettingShowFlag set, the button keeps ending the application and is only
-        ' coloured red. Otherwise its text becomes "ReStart", which changes what ButtonEnd_Click
-        ' does.
+        ' coloured red. Otherwise its text becomes "ReStart", which changes what
+        ' ButtonReStart_Click does.
         If FormSettingShowFlag Then
             ButtonReStart.ForeColor = Color.White
             ButtonReStart.BackColor = Color.Red
@@ -176,7 +176,7 @@ Public Class FormSetting
         Exit Sub
 
     End Sub
-    Private Sub ButtonEnd_Click(sender As Object, e As EventArgs) Handles ButtonReStart.Click
+    Private Sub ButtonReStart_Click(sender As Object, e As EventArgs) Handles ButtonReStart.Click
 
         Dim CallModule As String = ThisFormName & "." & System.Reflection.MethodBase.GetCurrentMethod.Name
 
@@ -199,7 +199,7 @@ Public Class FormSetting
         End                                               '    終了
 
     End Sub
-    Private Sub FormMain_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ResizeEnd
+    Private Sub FormSetting_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ResizeEnd
 
         Dim CallModule As String = ThisFormName & "." & System.Reflection.MethodBase.GetCurrentMethod.Name
 
