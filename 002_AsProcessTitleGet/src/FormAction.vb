@@ -88,9 +88,9 @@ Public Class FormAction
         For i As Integer = 0 To ButtonControlArray.Length - 1
             ' And evaluates both sides, so CancelTimeArray needs an entry for every button.
             If CancelTimeArray(i) > 0 And ShowFlag Then
-                ToolTipAction.SetToolTip(DirectCast(ButtonControlArray(i), Control), CStr(CancelTimeArray(i)) & " Sec")
+                ToolTipAction.SetToolTip(ButtonControlArray(i), CancelTimeArray(i) & " Sec")
             Else
-                ToolTipAction.SetToolTip(DirectCast(ButtonControlArray(i), Control), "")
+                ToolTipAction.SetToolTip(ButtonControlArray(i), "")
             End If
         Next
 
@@ -222,7 +222,7 @@ Public Class FormAction
             ToolTipAction.ReshowDelay = 1000     ' マウスポインタが移動してから、ツールチップが表示されるまで要する時間
             ToolTipAction.AutoPopDelay = 1000    ' ToolTipTitle の表示時間
             ToolTipAction.ShowAlways = True      ' if the control is disabled.
-            ToolTipAction.SetToolTip(DirectCast(ButtonLogEdit, Control), "Ctrl + or" & vbCrLf & "MouseUp")
+            ToolTipAction.SetToolTip(ButtonLogEdit, "Ctrl + or" & vbCrLf & "MouseUp")
         End If
 
         If VsCodeFlag = True Or NotePadFlag = True Then
@@ -245,7 +245,7 @@ Public Class FormAction
         ButtonControlArray(Val(ButtonLastNumber)).BackColor = Color.FromKnownColor(KnownColor.Control)
         ' A click on button 39 leaves manual input mode before the loop. The stop branch below
         ' therefore sees ManualInputFlag as False.
-        If ButtonControlArray(39).Equals(sender) Then
+        If ButtonControlArray(Val(ButtonLastNumber)).Equals(sender) Then
             ManualInputFlag = False
         End If
 
@@ -367,7 +367,7 @@ Public Class FormAction
                             ' 90 becomes three spaces and "90", all full width.
                             If TimerRemainingCount < 10000 Then
                                 ButtonControlArray(ActionNumber).Text =
-                                    StrConv(Strings.Right("     " & CStr(TimerRemainingCount), 5).ToString,
+                                    StrConv(Strings.Right("     " & TimerRemainingCount, 5),
                                                      VbStrConv.Wide) & " Sec"
                             Else
                                 ButtonControlArray(ActionNumber).Text =
@@ -788,7 +788,7 @@ Public Class FormAction
                 TextBoxEnd.Select()
                 JikokuSelect = "End"
                 JikokuData = ""
-                ToolTipAction.SetToolTip(DirectCast(TextBoxEnd, Control), "DoubleClick")
+                ToolTipAction.SetToolTip(TextBoxEnd, "DoubleClick")
             Case "End"
                 TextBoxEnd.Enabled = False
                 JikokuData = ""
@@ -1191,7 +1191,7 @@ Public Class FormAction
         If TimerRemainingCount Mod 2 = 0 Then
             If TimerRemainingCount < 10000 Then
                 ButtonControlArray(ActionNumber).Text =
-                    StrConv(Strings.Right("     " & CStr(TimerRemainingCount), 5).ToString,
+                    StrConv(Strings.Right("     " & TimerRemainingCount, 5),
                                      VbStrConv.Wide) & " Sec"
             Else
                 ButtonControlArray(ActionNumber).Text = TimerRemainingCount.ToString & " Sec"
@@ -1377,7 +1377,7 @@ Public Class FormAction
             For i As Integer = 1 To 4
                 JikokuDataKoushin(ThisProcedureName, Mid(TextBoxStart.Text, i, 1))
             Next
-            ToolTipAction.SetToolTip(DirectCast(TextBoxEnd, Control), "")
+            ToolTipAction.SetToolTip(TextBoxEnd, "")
         End If
 
 

@@ -594,7 +594,7 @@ Public Class FormSetting
                     ' sign.
                     If CheckAnswer = True Then
                         Try
-                            My.Settings(FindString) = FindValue.ToString
+                            My.Settings(FindString) = FindValue
                         Catch ex As Exception
                             DialogMessage = "  Record count = " & ReadCount.ToString _
                                 & vbCrLf & "     Read data = '" & RecordData & "'" _
@@ -629,7 +629,7 @@ Public Class FormSetting
 
                     If CheckAnswer = True Then
                         Try
-                            My.Settings(FindString) = FindValue.ToString
+                            My.Settings(FindString) = FindValue
                         Catch ex As Exception
                             DialogMessage = "  Record count = " & ReadCount.ToString _
                                 & vbCrLf & "     Read data = '" & RecordData & "'" _
@@ -851,10 +851,10 @@ Public Class FormSetting
 
         ErrorLogStreamWriter.Write(Format(Now, "yyyy/MM/dd") & "  " _
                                    & Format(Now, "HH:mm:ss.fff") & vbCrLf)
-        ErrorLogStreamWriter.Write(Format("----------------------------------------------------------------" & vbCrLf))
-        ErrorLogStreamWriter.Write(Format("    ErrorCount = " & ErrorLogCount.ToString & vbCrLf))
+        ErrorLogStreamWriter.Write("----------------------------------------------------------------" & vbCrLf)
+        ErrorLogStreamWriter.Write("    ErrorCount = " & ErrorLogCount.ToString & vbCrLf)
         ErrorLogStreamWriter.Write(ErrorMessage & vbCrLf)
-        ErrorLogStreamWriter.Write(Format("----------------------------------------------------------------" & vbCrLf))
+        ErrorLogStreamWriter.Write("----------------------------------------------------------------" & vbCrLf)
         ErrorLogStreamWriter.Write(vbCrLf)
         ErrorLogStreamWriter.Close()
 
