@@ -35,8 +35,7 @@ Public Class FormMain
 
         ' The loop bound is inclusive, so CommandLineArgumentArray needs at least
         ' ParameterCountMax + 1 elements.
-        Dim UB As Integer = ParameterCountMax
-        For ParameterCount = 0 To UB
+        For ParameterCount = 0 To ParameterCountMax
             ' Padding with spaces lets Mid read positions 2 and 3 even for empty or one-character
             ' arguments; only drive-letter forms such as "C:\x" match.
             If Mid(CommandLineArgumentArray(ParameterCount) & "   ", 2, 2) = ":\" Then

@@ -135,10 +135,6 @@ Public Class FormAction
             End If
         End If
 
-        Dim config As System.Configuration.Configuration =
-            System.Configuration.ConfigurationManager.OpenExeConfiguration(
-            System.Configuration.ConfigurationUserLevel.PerUserRoamingAndLocal)
-
         ' The array index is the button number used in settings keys, ButtonNameArray,
         ' CancelTimeArray and ActionNumber. The order must stay 00 to 39.
         ButtonControlArray = {Button00, Button01, Button02, Button03, Button04, Button05, Button06, Button07,
